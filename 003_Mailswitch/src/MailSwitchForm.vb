@@ -341,6 +341,8 @@ Public Class MailSwitchForm
         ' The icon is hidden and disposed before closing so it does not linger in the tray.
         NotifyIcon.Visible = False
         NotifyIcon.Dispose()
+        ' The designer disables this form, and Mono ignores Close on a disabled form.
+        Me.Enabled = True
         Me.Close()
 
     End Sub
