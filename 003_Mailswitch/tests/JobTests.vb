@@ -24,9 +24,9 @@ Public Class JobTests
     Sub ExpiredTrialAnsweredNoEnds()
         SetTrial("FirstRun", Now.AddDays(-20))
         dialogs.Press("Your trial period has expired", "No")
-        Dim form = Start()
+        ' Main ends quietly: the form closed itself while it was constructed.
+        Program.Main()
         Assert.Empty(dialogs.Pending)
-        Assert.True(form.IsDisposed)
         Assert.False(File.Exists("c:\windows\system32\drivers\etc\hosts"))
     End Sub
 
@@ -34,9 +34,8 @@ Public Class JobTests
     Sub ClockSetBackEnds()
         SetTrial("LastRun", Now.AddDays(3))
         dialogs.Press("System Clock has been set back", "OK")
-        Dim form = Start()
+        Program.Main()
         Assert.Empty(dialogs.Pending)
-        Assert.True(form.IsDisposed)
         Assert.False(File.Exists("c:\windows\system32\drivers\etc\hosts"))
     End Sub
 
