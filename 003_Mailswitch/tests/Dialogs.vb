@@ -88,6 +88,9 @@ Public MustInherit Class Fresh
         Directory.SetCurrentDirectory(Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName)
         Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree("Software\MailSwitch", False)
         MailSwitchForm.nmail = 0
+        For Each entries In {MailSwitchForm.Nicknam, MailSwitchForm.mailnam, MailSwitchForm.mailadd, MailSwitchForm.ipstrt, MailSwitchForm.ipend}
+            Array.Clear(entries, 0, entries.Length)
+        Next
         MailSwitchForm.mailhost = Nothing
     End Sub
 
