@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Answers the dialogs that the code under test opens, in order: each step waits for the open form
 ''' whose Name is its key or whose message holds it, then acts on it. A form that no step expects
-''' ends the thread's message loops after five seconds, so a wrong dialog fails the test instead
+''' is disposed after five seconds, so a wrong dialog fails the test instead
 ''' of hanging it.
 ''' </summary>
 Friend Class Dialogs
@@ -57,7 +57,7 @@ Friend Class Dialogs
             If idle > 100 Then
                 idle = 0
                 unexpected.Add(top.Name & Message(top))
-                Application.ExitThread()
+                top.Dispose()
             End If
         End If
     End Sub
