@@ -94,7 +94,7 @@ Public MustInherit Class Fresh
         MailSwitchForm.mailhost = Nothing
     End Sub
 
-    ''' <summary>Starts the program as Sub Main does, while the dialogs answer.</summary>
+    ''' <summary>Creates MailSwitchForm as Sub Main does, while the dialogs answer.</summary>
     Friend Function Start() As MailSwitchForm
         Dim form As New MailSwitchForm
         forms.Add(form)
