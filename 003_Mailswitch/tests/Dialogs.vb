@@ -1,8 +1,7 @@
 ''' <summary>
 ''' Answers the dialogs that the code under test opens, in order: each step waits for the open form
 ''' whose Name is its key or whose message holds it, then acts on it. A form that no step expects
-''' is disposed after five seconds, so a wrong dialog fails the test instead
-''' of hanging it.
+''' is disposed after five seconds, so a wrong dialog fails the test instead of hanging it.
 ''' </summary>
 Friend Class Dialogs
     Implements IDisposable
