@@ -38,7 +38,7 @@ namespace ActiveLock17 {
 		public void remove_InvalidDate(__ActiveLock_InvalidDateEventHandler EventDelegate) {
 			Monitor.Enter(this);
 			try {
-				int count = m_aEventSinkHelpers.Count;
+				int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 				int index = 0;
 				if (0 < count) {
 					while (true) {
@@ -88,7 +88,7 @@ namespace ActiveLock17 {
 		public void remove_Transference(__ActiveLock_TransferenceEventHandler EventDelegate) {
 			Monitor.Enter(this);
 			try {
-				int count = m_aEventSinkHelpers.Count;
+				int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 				int index = 0;
 				if (0 < count) {
 					while (true) {
@@ -131,7 +131,7 @@ namespace ActiveLock17 {
 		public void remove_Registration(__ActiveLock_RegistrationEventHandler EventDelegate) {
 			Monitor.Enter(this);
 			try {
-				int count = m_aEventSinkHelpers.Count;
+				int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 				int index = 0;
 				if (0 < count) {
 					while (true) {
