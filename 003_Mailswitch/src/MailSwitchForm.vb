@@ -17,17 +17,17 @@ Public Class MailSwitchForm
 
         'Add any initialization after the InitializeComponent() call
         Initializenotifyicon()
-        ' Register runs before any tray interaction. If it exits, setup is skipped because
-        ' _ipIndex is left at 1.
+        ' Register runs before any tray interaction. If it exits, setup is skipped because i
+        ' is left at 1.
         Register()
     End Sub
 
     Public Shared _currentIp As IPAddress
     ''' <summary>
-    ''' _ipIndex and _mailIndex are shared loop counters reused by every method. In Register,
-    ''' _ipIndex = 1 also means the program is exiting.
+    ''' i and j are shared loop counters reused by every method. In Register, i = 1 also means
+    ''' the program is exiting.
     ''' </summary>
-    Public Shared _ipIndex, _mailIndex, nmail, done As Integer
+    Public Shared i, j, nmail, done As Integer
     Public Shared Nicknam(20), mailnam(20), mailadd(20), mailsub(20), locat As String
     Public Shared ipvalue(20), ipstrt(20), ipend(20), IPfile, mailhost, savenam As String
     Public Shared _ipStartOctets(20), _ipEndOctets(20) As Integer
@@ -66,7 +66,7 @@ Public Class MailSwitchForm
         Dim regform As New RegistrationForm
         'Testing for valid registration and or run time period
 
-        _ipIndex = 0
+        i = 0
         regform.regcode.Text = regform.AxActiveLock1.SoftwareCode
         If (regform.AxActiveLock1.RegisteredUser) = False Then
             ' The trial lasts 15 days. At exactly 15 used days the program still runs and reports
@@ -82,14 +82,14 @@ Public Class MailSwitchForm
                     Exitapp()
                     ' Set after Exitapp so the checks below skip reading the config and rewriting
                     ' the hosts file.
-                    _ipIndex = 1
+                    i = 1
                 End If
                 ' The registration dialog may close without registering, so the check is repeated.
-                If _ipIndex = 0 Then
+                If i = 0 Then
                     If (regform.AxActiveLock1.RegisteredUser) = False Then
                         regform.Close()
                         Exitapp()
-                        _ipIndex = 1
+                        i = 1
                     End If
                 End If
             Else
@@ -98,13 +98,13 @@ Public Class MailSwitchForm
                     MessageBox.Show("System Clock has been set back. MailSwitch will now terminate", "MailSwitch - System Date Changed", MessageBoxButtons.OK, MessageBoxIcon.Stop)
                     regform.Close()
                     Exitapp()
-                    _ipIndex = 1
+                    i = 1
                 End If
                 'Display Registration periiod times and request form display
-                If _ipIndex = 0 Then
+                If i = 0 Then
                     ' For example, 12 used days gives 15 - 12 = 3 days left.
-                    _mailIndex = 15 - (regform.AxActiveLock1.UsedDays)
-                    DialogResult = MessageBox.Show("You have " & _mailIndex & " days left to evaluate the program. Do you want to regester the program now?", "MailSwitch - Evaluation Period", MessageBoxButtons.YesNo, MessageBoxIcon.Information)
+                    j = 15 - (regform.AxActiveLock1.UsedDays)
+                    DialogResult = MessageBox.Show("You have " & j & " days left to evaluate the program. Do you want to regester the program now?", "MailSwitch - Evaluation Period", MessageBoxButtons.YesNo, MessageBoxIcon.Information)
                     If DialogResult = DialogResult.Yes Then
                         regform.ShowDialog()
                     Else
@@ -113,7 +113,7 @@ Public Class MailSwitchForm
                 End If
             End If
         End If
-        If _ipIndex = 0 Then
+        If i = 0 Then
             'Set up path name for save file
             savenam = "c:\windows\system32\drivers\etc\hosts"
             ' A relative path, so the file is resolved against the current working directory.
@@ -143,21 +143,21 @@ Public Class MailSwitchForm
     End Sub
     Sub IPadd()
         Dim nint, ip0 As Integer
-        For _ipIndex = 1 To nmail
+        For i = 1 To nmail
             ' Val gives 0 when the second character is not a digit, so only such names are looked
             ' up. A name shorter than two characters makes Substring throw.
-            nint = Val(mailnam(_ipIndex).Substring(1, 1))
+            nint = Val(mailnam(i).Substring(1, 1))
             If nint = 0 Then
-                _mailIndex = 1
-                Dim myIPs() As IPAddress = Dns.Resolve(mailnam(_ipIndex)).AddressList
+                j = 1
+                Dim myIPs() As IPAddress = Dns.Resolve(mailnam(i)).AddressList
                 ' When a name resolves to several addresses, the last one is kept.
                 For ip0 = 0 To myIPs.Length - 1
                     _currentIp = myIPs(ip0)
-                    mailadd(_ipIndex) = _currentIp.ToString
-                    _mailIndex = _mailIndex + 1
+                    mailadd(i) = _currentIp.ToString
+                    j = j + 1
                 Next
             End If
-        Next _ipIndex
+        Next i
     End Sub
 
     ''' <summary>
@@ -171,12 +171,12 @@ Public Class MailSwitchForm
         Dim sw As System.IO.StreamWriter
         sw = New System.IO.StreamWriter(IPfile)
         sw.WriteLine(nmail)
-        For _ipIndex = 1 To nmail
-            sw.WriteLine(Nicknam(_ipIndex))
-            sw.WriteLine(mailnam(_ipIndex))
-            sw.WriteLine(mailadd(_ipIndex))
-            sw.WriteLine(ipstrt(_ipIndex))
-            sw.WriteLine(ipend(_ipIndex))
+        For i = 1 To nmail
+            sw.WriteLine(Nicknam(i))
+            sw.WriteLine(mailnam(i))
+            sw.WriteLine(mailadd(i))
+            sw.WriteLine(ipstrt(i))
+            sw.WriteLine(ipend(i))
         Next
         sw.WriteLine("")
         'End code
@@ -195,38 +195,38 @@ Public Class MailSwitchForm
 
 
     Sub ipget()
-        _ipIndex = 1
+        i = 1
         ' Only ipvalue(1), the first address, is used by ipcheck.
         Dim myIPs() As IPAddress = Dns.Resolve(SystemInformation.ComputerName).AddressList
         Dim ip0 As Integer
 
         For ip0 = 0 To myIPs.Length - 1
             _currentIp = myIPs(ip0)
-            ipvalue(_ipIndex) = _currentIp.ToString
-            _ipIndex = _ipIndex + 1
+            ipvalue(i) = _currentIp.ToString
+            i = i + 1
         Next
     End Sub
     Sub ipcheck()
         Dim p1, p2 As Integer
         done = 0
-        For _mailIndex = 1 To nmail
-            p1 = _ipStartOctets(_mailIndex)
-            p2 = _ipEndOctets(_mailIndex)
-            For _ipIndex = p1 To p2
+        For j = 1 To nmail
+            p1 = _ipStartOctets(j)
+            p2 = _ipEndOctets(j)
+            For i = p1 To p2
                 ' Compares the address text with prefix plus octet. For example, prefix "10.0.5."
                 ' with range 10 to 50 matches 10.0.5.23. The end address's first three octets are
                 ' ignored.
-                If ipvalue(1) = mailsub(_mailIndex) & Convert.ToString(_ipIndex) Then
-                    mailhost = mailadd(_mailIndex)
-                    locat = Nicknam(_mailIndex)
+                If ipvalue(1) = mailsub(j) & Convert.ToString(i) Then
+                    mailhost = mailadd(j)
+                    locat = Nicknam(j)
                     done = 1
                     ' Pushing both counters past their limits ends both loops, so the first
                     ' matching entry wins.
-                    _ipIndex = _ipEndOctets(_mailIndex) + 1
-                    _mailIndex = nmail + 1
+                    i = _ipEndOctets(j) + 1
+                    j = nmail + 1
                 End If
             Next
-        Next _mailIndex
+        Next j
         ' With no match, mailhost keeps its previous value, and hostswrite still writes it.
         If done = 1 Then
             NotifyIcon.Icon = mailok
@@ -244,12 +244,12 @@ Public Class MailSwitchForm
             sr = New System.IO.StreamReader(IPfile)
             ' Get initial data
             nmail = CType(sr.ReadLine(), Integer)
-            For _ipIndex = 1 To nmail
-                Nicknam(_ipIndex) = CType(sr.ReadLine(), String)
-                mailnam(_ipIndex) = CType(sr.ReadLine(), String)
-                mailadd(_ipIndex) = CType(sr.ReadLine(), String)
-                ipstrt(_ipIndex) = CType(sr.ReadLine(), String)
-                ipend(_ipIndex) = CType(sr.ReadLine(), String)
+            For i = 1 To nmail
+                Nicknam(i) = CType(sr.ReadLine(), String)
+                mailnam(i) = CType(sr.ReadLine(), String)
+                mailadd(i) = CType(sr.ReadLine(), String)
+                ipstrt(i) = CType(sr.ReadLine(), String)
+                ipend(i) = CType(sr.ReadLine(), String)
             Next
             ' End reading the file
             sr.Close()
@@ -261,12 +261,12 @@ Public Class MailSwitchForm
         Dim ips As String
         ' Pass 1 takes the prefix and start octet from ipstrt, and pass 2 takes only the end octet
         ' from ipend.
-        For _mailIndex = 1 To 2
-            For _ipIndex = 1 To nmail
-                If _mailIndex = 1 Then
-                    ips = ipstrt(_ipIndex)
+        For j = 1 To 2
+            For i = 1 To nmail
+                If j = 1 Then
+                    ips = ipstrt(i)
                 Else
-                    ips = ipend(_ipIndex)
+                    ips = ipend(i)
                 End If
                 len = Strings.Len(ips)
                 ' Get sysystem ip address
@@ -275,19 +275,19 @@ Public Class MailSwitchForm
                     If ips.Chars(ipv) = "." Then
                         scount = scount + 1
                         If scount = 3 Then
-                            If _mailIndex = 1 Then
-                                mailsub(_ipIndex) = Mid(ips, 1, ipv + 1)
-                                _ipStartOctets(_ipIndex) = Val(Mid(ips, ipv + 2, len))
+                            If j = 1 Then
+                                mailsub(i) = Mid(ips, 1, ipv + 1)
+                                _ipStartOctets(i) = Val(Mid(ips, ipv + 2, len))
                             Else
-                                _ipEndOctets(_ipIndex) = Val(Mid(ips, ipv + 2, len))
+                                _ipEndOctets(i) = Val(Mid(ips, ipv + 2, len))
                             End If
                             ' Ends the scan after the third dot.
                             ipv = len
                         End If
                     End If
                 Next
-            Next _ipIndex
-        Next _mailIndex
+            Next i
+        Next j
     End Sub
     ''' <summary>
     ''' Deletes and rewrites the whole hosts file, so every entry other than localhost and mail is
