@@ -57,8 +57,7 @@ Public Class MailSwitchForm
         iconMenu(3).DefaultItem = True
         iconMenu(4) = New MenuItem("Exit", New EventHandler(AddressOf ExitSelect))
 
-        Dim contextMenu As ContextMenu = New ContextMenu(iconMenu)
-        NotifyIcon.ContextMenu = contextMenu
+        NotifyIcon.ContextMenu = New ContextMenu(iconMenu)
 
 
     End Sub
@@ -189,8 +188,7 @@ Public Class MailSwitchForm
     End Sub
     Sub About(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' Show a Messagebox with our program info.
-        Dim result As DialogResult
-        result = MessageBox.Show("MailSwitch Version 1.0" & vbCrLf & "Calrifen, LLC" & vbCrLf & "Copyright 2006", "About MailSwitch", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        MessageBox.Show("MailSwitch Version 1.0" & vbCrLf & "Calrifen, LLC" & vbCrLf & "Copyright 2006", "About MailSwitch", MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
 
 
@@ -245,11 +243,11 @@ Public Class MailSwitchForm
             ' Get initial data
             nmail = CType(sr.ReadLine(), Integer)
             For i = 1 To nmail
-                Nicknam(i) = CType(sr.ReadLine(), String)
-                mailnam(i) = CType(sr.ReadLine(), String)
-                mailadd(i) = CType(sr.ReadLine(), String)
-                ipstrt(i) = CType(sr.ReadLine(), String)
-                ipend(i) = CType(sr.ReadLine(), String)
+                Nicknam(i) = sr.ReadLine()
+                mailnam(i) = sr.ReadLine()
+                mailadd(i) = sr.ReadLine()
+                ipstrt(i) = sr.ReadLine()
+                ipend(i) = sr.ReadLine()
             Next
             ' End reading the file
             sr.Close()
