@@ -13,8 +13,7 @@ namespace AxActiveLock17 {
             this.parent = parent;
         }
         public virtual void InvalidDate() {    
-            EventArgs     e = new EventArgs();
-            parent.RaiseOnInvalidDate(parent, e);
+            parent.RaiseOnInvalidDate(parent, new EventArgs());
         }
         public virtual void Transference(ref bool wasSuccessful, ref string liberationKey) {    
              __ActiveLock_TransferenceEvent e = new __ActiveLock_TransferenceEvent(wasSuccessful, liberationKey);
