@@ -29,20 +29,20 @@ namespace ActiveLock17
 		/// <summary>
 		/// Both arguments are by reference, so a handler's changes go back to the component.
 		/// </summary>
-		public void Transference(ref bool a, ref string b)
+		public void Transference(ref bool WasSuccessful, ref string LiberationKey)
 		{
 			if (m_TransferenceDelegate != null)
 			{
-				m_TransferenceDelegate(ref a, ref b);
+				m_TransferenceDelegate(ref WasSuccessful, ref LiberationKey);
 				return;
 			}
 		}
 
-		public void Registration(ref bool a)
+		public void Registration(ref bool WasSuccessful)
 		{
 			if (m_RegistrationDelegate != null)
 			{
-				m_RegistrationDelegate(ref a);
+				m_RegistrationDelegate(ref WasSuccessful);
 				return;
 			}
 		}
