@@ -22,11 +22,9 @@ namespace ActiveLock17 {
 				if(m_ConnectionPoint == null)
 					Init();
 				__ActiveLock_SinkHelper aEventSinkHelper = new __ActiveLock_SinkHelper();
-				int cookie = 0;
 				// Advise must succeed before the helper is kept, because its cookie is the only
 				// way to Unadvise later.
-				m_ConnectionPoint.Advise(aEventSinkHelper, out cookie);
-				aEventSinkHelper.m_dwCookie = cookie;
+				m_ConnectionPoint.Advise(aEventSinkHelper, out aEventSinkHelper.m_dwCookie);
 				aEventSinkHelper.m_InvalidDateDelegate = EventDelegate;
 				m_aEventSinkHelpers.Add(aEventSinkHelper);
 			}
@@ -74,9 +72,7 @@ namespace ActiveLock17 {
 				if(m_ConnectionPoint == null)
 					Init();
 				__ActiveLock_SinkHelper aEventSinkHelper = new __ActiveLock_SinkHelper();
-				int cookie = 0;
-				m_ConnectionPoint.Advise(aEventSinkHelper, out cookie);
-				aEventSinkHelper.m_dwCookie = cookie;
+				m_ConnectionPoint.Advise(aEventSinkHelper, out aEventSinkHelper.m_dwCookie);
 				aEventSinkHelper.m_TransferenceDelegate = EventDelegate;
 				m_aEventSinkHelpers.Add(aEventSinkHelper);
 			}
@@ -117,9 +113,7 @@ namespace ActiveLock17 {
 				if(m_ConnectionPoint == null)
 					Init();
 				__ActiveLock_SinkHelper aEventSinkHelper = new __ActiveLock_SinkHelper();
-				int cookie = 0;
-				m_ConnectionPoint.Advise(aEventSinkHelper, out cookie);
-				aEventSinkHelper.m_dwCookie = cookie;
+				m_ConnectionPoint.Advise(aEventSinkHelper, out aEventSinkHelper.m_dwCookie);
 				aEventSinkHelper.m_RegistrationDelegate = EventDelegate;
 				m_aEventSinkHelpers.Add(aEventSinkHelper);
 			}
@@ -162,11 +156,9 @@ namespace ActiveLock17 {
 		public void Dispose() { Finalize(); GC.SuppressFinalize(this); }
 	
 		private void Init() {
-			UCOMIConnectionPoint cp = null;
 			// Identifies the event interface whose connection point is looked up in the container.
-			Guid guid = new Guid(new byte[16] { 223, 231, 51, 160, 195, 135, 244, 64, 163, 134, 230, 207, 207, 89, 225, 37 });
-			m_ConnectionPointContainer.FindConnectionPoint(ref guid, out cp);
-			m_ConnectionPoint = (UCOMIConnectionPoint)cp;
+			Guid guid = typeof(__ActiveLock).GUID;
+			m_ConnectionPointContainer.FindConnectionPoint(ref guid, out m_ConnectionPoint);
 			m_aEventSinkHelpers = new ArrayList();
 		}
 	}
