@@ -22,7 +22,6 @@ namespace ActiveLock17
 			if (m_InvalidDateDelegate != null)
 			{
 				m_InvalidDateDelegate();
-				return;
 			}
 		}
 
@@ -34,7 +33,6 @@ namespace ActiveLock17
 			if (m_TransferenceDelegate != null)
 			{
 				m_TransferenceDelegate(ref WasSuccessful, ref LiberationKey);
-				return;
 			}
 		}
 
@@ -43,7 +41,6 @@ namespace ActiveLock17
 			if (m_RegistrationDelegate != null)
 			{
 				m_RegistrationDelegate(ref WasSuccessful);
-				return;
 			}
 		}
 
